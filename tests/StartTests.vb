@@ -1,0 +1,20 @@
+Imports Xunit
+
+Public Class StartTests
+    Inherits FormTest
+
+    <Fact>
+    Public Sub OpensWithPinTableGraphAndTimeAxis()
+        Dim buttons = form.gbPort.Controls.OfType(Of Button)()
+        Dim types = buttons.Where(Function(b) b.Name.StartsWith("cmdType")).ToList()
+        Dim statuses = buttons.Where(Function(b) b.Name.StartsWith("cmdStatus")).ToList()
+        Assert.Equal(13, types.Count)
+        Assert.All(types, Sub(b) Assert.Equal("Input", b.Text))
+        Assert.Equal(13, statuses.Count)
+        Assert.All(statuses, Sub(b) Assert.Equal("Low", b.Text))
+        Assert.NotNull(form.pictureBox1.Image)
+        Assert.Equal("5", form.txtPeriod.Text)
+        Assert.Equal("5s", form.lblSec1.Text)
+        Assert.Equal("50s", form.lblSec10.Text)
+    End Sub
+End Class
