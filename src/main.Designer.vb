@@ -108,6 +108,7 @@ Private Sub InitializeComponent()
         Me.cmdPeriodSet = New System.Windows.Forms.Button
         Me.Timer1 = New System.Windows.Forms.Timer(Me.components)
         Me.Timer2 = New System.Windows.Forms.Timer(Me.components)
+        Me.Timer3 = New System.Windows.Forms.Timer(Me.components)
         Me.picbox_logo = New System.Windows.Forms.PictureBox
         Me.GroupBox1.SuspendLayout()
         Me.gbMode.SuspendLayout()
@@ -991,6 +992,11 @@ Private Sub InitializeComponent()
         Me.Timer2.Enabled = True
         Me.Timer2.Interval = 1000
         '
+        'Timer3
+        '
+        Me.Timer3.Enabled = True
+        Me.Timer3.Interval = 10
+        '
         'picbox_logo
         '
         Me.picbox_logo.Image = CType(resources.GetObject("picbox_logo.Image"), System.Drawing.Image)
@@ -1114,6 +1120,7 @@ Private Sub InitializeComponent()
     Friend WithEvents cmdRedLED As System.Windows.Forms.Button
     Friend WithEvents cmdGrnLED As System.Windows.Forms.Button
     Friend WithEvents Timer2 As System.Windows.Forms.Timer
+    Friend WithEvents Timer3 As System.Windows.Forms.Timer
     Friend WithEvents cmdTypeA0 As System.Windows.Forms.Button
     Friend WithEvents cmdTypeA1 As System.Windows.Forms.Button
     Friend WithEvents picbox_logo As System.Windows.Forms.PictureBox

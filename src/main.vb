@@ -379,6 +379,13 @@ Lx_1:   MsgBox("Port " & SerialPort1.PortName & " is Unavailable", MsgBoxStyle.C
 
     End Sub
 
+    Private Sub Timer3_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer3.Tick
+        ' Mono never raises DataReceived, so the bytes that wait are handed to dataUpdate here.
+        If SerialPort1.IsOpen AndAlso SerialPort1.BytesToRead > 0 Then
+            dataUpdate(SerialPort1.ReadExisting)
+        End If
+    End Sub
+
     Public Sub dataUpdate(ByVal Buffer As String)
         Dim iBuf As Int16
         For iBuf = 1 To Len(Buffer)
