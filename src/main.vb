@@ -16,11 +16,10 @@ Public Class main
     Dim sg6Buf(110) As Int16
     Dim tmpBuf(110) As Int16
     ''' <summary>
-    ''' The scratch block takes 2 bytes per element because SystemDefaultCharSize is 2 on Windows,
-    ''' the same width as Int16. For 111 elements that is 222 bytes. It is allocated once and reused
-    ''' by every channel shift.
+    ''' The scratch block takes 2 bytes per element, the width of Int16. For 111 elements that is
+    ''' 222 bytes. It is allocated once and reused by every channel shift.
     ''' </summary>
-    Dim sz As Integer = Marshal.SystemDefaultCharSize * sg1Buf.Length
+    Dim sz As Integer = Marshal.SizeOf(GetType(Int16)) * sg1Buf.Length
     Dim pnt As IntPtr = Marshal.AllocHGlobal(sz)
 
     Dim cmdPinType(20) As Button
@@ -484,16 +483,16 @@ Lx_1:   MsgBox("Port " & SerialPort1.PortName & " is Unavailable", MsgBoxStyle.C
                             Marshal.Copy(pnt, sg5Buf, 0, 111)
                     End Select
                 End If
-            End If
 
-            ' On port B only B2 is polled, and its reading fills slot 5 and sg6Buf.
-            If (Chr(rxBuf(2))) = "B" Then
-                Dim ad_sg As Int16
-                ad_sg = Chr(rxBuf(8)) & Chr(rxBuf(9)) & Chr(rxBuf(10)) & Chr(rxBuf(11))
-                cmdPinStatus(5).Text = Format(((ad_sg * 5) / 1024), "0.00") & "V"
-                sg6Buf(101) = 1024 - ad_sg
-                Marshal.Copy(sg6Buf, 1, pnt, 110)
-                Marshal.Copy(pnt, sg6Buf, 0, 111)
+                ' On port B only B2 is polled, and its reading fills slot 5 and sg6Buf.
+                If (Chr(rxBuf(2))) = "B" Then
+                    Dim ad_sg As Int16
+                    ad_sg = Chr(rxBuf(8)) & Chr(rxBuf(9)) & Chr(rxBuf(10)) & Chr(rxBuf(11))
+                    cmdPinStatus(5).Text = Format(((ad_sg * 5) / 1024), "0.00") & "V"
+                    sg6Buf(101) = 1024 - ad_sg
+                    Marshal.Copy(sg6Buf, 1, pnt, 110)
+                    Marshal.Copy(pnt, sg6Buf, 0, 111)
+                End If
             End If
         End If
 
