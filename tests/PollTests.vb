@@ -19,4 +19,25 @@ Public Class PollTests
         Assert.True(WaitFor(Function() form.cmdStatusB2.Text = "Low"))
         Assert.Equal(Color.Lime, form.cmdStatusB2.BackColor)
     End Sub
+
+    <Fact>
+    Public Sub AnalogAcquisitionShowsVoltsAndMovesTraces()
+        Connect("A0=512", "A1=1023")
+        form.cmdMode.PerformClick()
+        form.cmdTypeA0.PerformClick()
+        Assert.True(WaitFor(Function() form.cmdStatusA0.Text = "2.50V"))
+        Assert.True(WaitFor(Function() form.cmdStatusA1.Text = "5.00V"))
+
+        ' A0's trace, red at 2.5 V, grows leftwards from the graph's right end, one step a round.
+        Dim traced = Function() PixelsInRow(Color.Red, 150)
+        Assert.True(WaitFor(Function() traced() > 0))
+        Dim first = traced()
+        Assert.True(WaitFor(Function() traced() > first + 10))
+        Assert.Equal(0, PixelsInRow(Color.Orange, 0))
+    End Sub
+
+    Function PixelsInRow(ByVal colour As Color, ByVal y As Integer) As Integer
+        Dim graph = CType(form.pictureBox1.Image, Bitmap)
+        Return Enumerable.Range(0, graph.Width).Count(Function(x) graph.GetPixel(x, y).ToArgb() = colour.ToArgb())
+    End Function
 End Class
