@@ -379,10 +379,16 @@ Lx_1:   MsgBox("Port " & SerialPort1.PortName & " is Unavailable", MsgBoxStyle.C
     End Sub
 
     Private Sub Timer3_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer3.Tick
-        ' Mono never raises DataReceived, so the bytes that wait are handed to dataUpdate here.
-        If SerialPort1.IsOpen AndAlso SerialPort1.BytesToRead > 0 Then
-            dataUpdate(SerialPort1.ReadExisting)
-        End If
+        ' Mono never raises DataReceived, so the bytes that wait are handed to dataUpdate here. A
+        ' port that has gone throws on BytesToRead; transmit_command finds it on its next write.
+        Dim waiting As String = ""
+        Try
+            If SerialPort1.IsOpen AndAlso SerialPort1.BytesToRead > 0 Then
+                waiting = SerialPort1.ReadExisting
+            End If
+        Catch ex As Exception
+        End Try
+        If waiting <> "" Then dataUpdate(waiting)
     End Sub
 
     Public Sub dataUpdate(ByVal Buffer As String)

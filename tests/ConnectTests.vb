@@ -21,6 +21,24 @@ Public Class ConnectTests
     End Sub
 
     <Fact>
+    Public Sub PortBoxListsTheBoardsPortWhileDisconnected()
+        board = New Board({})
+        Assert.True(WaitFor(Function() form.cboPort.Items.Contains(Port)))
+    End Sub
+
+    <Fact>
+    Public Sub LostBoardDisconnects()
+        Connect()
+        board.Dispose()
+        Assert.True(WaitFor(Function() messages.Contains("Port " & Port & " is Disconnected")))
+        Assert.Equal("Connect", form.cmdConnect.Text)
+        Assert.False(form.Timer1.Enabled)
+        Assert.True(form.cboPort.Enabled)
+        Assert.False(form.gbPort.Enabled)
+        Assert.False(form.gbMode.Enabled)
+    End Sub
+
+    <Fact>
     Public Sub PortThatCannotBeOpenedIsUnavailable()
         form.cboPort.Text = "/dev/ttyUSB8"
         form.cmdConnect.PerformClick()

@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports Xunit
 
 Public Class DataUpdateTests
@@ -8,7 +7,7 @@ Public Class DataUpdateTests
     Public Sub B2TakesOnlyItsOwnReading()
         Connect()
         form.cmdMode.PerformClick()
-        Dim history = CType(form.GetType().GetField("sg6Buf", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(form), Short())
+        Dim history = Me.History(6)
 
         ' One round's replies from A5 on, each handed on as the serial line brings it.
         form.dataUpdate("<AA5r   1023>")

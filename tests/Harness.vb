@@ -40,6 +40,11 @@ Public MustInherit Class FormTest
         Return True
     End Function
 
+    ' The history of channel 1..6 (sg1Buf..sg6Buf), as plot_graph draws it.
+    Protected Function History(ByVal channel As Integer) As Short()
+        Return form.GetType().GetField("sg" & channel & "Buf", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(form)
+    End Function
+
     ' Starts the board stand-in on Port and connects to it through the form's own buttons.
     Protected Sub Connect(ByVal ParamArray levels() As String)
         board = New Board(levels)
@@ -61,7 +66,7 @@ Public Class Board
     Implements IDisposable
 
     ReadOnly socat As Process
-    ReadOnly lines As New List(Of String)
+    ReadOnly printed As New List(Of String)
 
     Sub New(ByVal levels() As String)
         Dim exe = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Board.exe")
@@ -71,8 +76,8 @@ Public Class Board
         info.RedirectStandardOutput = True
         socat = Process.Start(info)
         AddHandler socat.OutputDataReceived, Sub(sender, e)
-                                                 SyncLock lines
-                                                     lines.Add(e.Data)
+                                                 SyncLock printed
+                                                     printed.Add(e.Data)
                                                  End SyncLock
                                              End Sub
         socat.BeginOutputReadLine()
@@ -80,10 +85,21 @@ Public Class Board
     End Sub
 
     Function Said(ByVal line As String) As Boolean
-        SyncLock lines
-            Return lines.Contains(line)
+        Return Lines().Contains(line)
+    End Function
+
+    ' What the board has printed since it started or was last told to forget.
+    Function Lines() As String()
+        SyncLock printed
+            Return printed.ToArray()
         End SyncLock
     End Function
+
+    Sub Forget()
+        SyncLock printed
+            printed.Clear()
+        End SyncLock
+    End Sub
 
     ' Gives a level in counts on the board's standard input, as PIN=COUNTS, and waits until it is taken.
     Sub SetLevel(ByVal pin As String, ByVal counts As Integer)
