@@ -45,6 +45,12 @@ Public MustInherit Class FormTest
         Return form.GetType().GetField("sg" & channel & "Buf", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(form)
     End Function
 
+    ' How many pixels of the graph's row y are of the colour.
+    Protected Function PixelsInRow(ByVal colour As Color, ByVal y As Integer) As Integer
+        Dim graph = CType(form.pictureBox1.Image, Bitmap)
+        Return Enumerable.Range(0, graph.Width).Count(Function(x) graph.GetPixel(x, y).ToArgb() = colour.ToArgb())
+    End Function
+
     ' Starts the board stand-in on Port and connects to it through the form's own buttons.
     Protected Sub Connect(ByVal ParamArray levels() As String)
         board = New Board(levels)

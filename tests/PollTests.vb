@@ -35,9 +35,4 @@ Public Class PollTests
         Assert.True(WaitFor(Function() traced() > first + 10))
         Assert.Equal(0, PixelsInRow(Color.Orange, 0))
     End Sub
-
-    Function PixelsInRow(ByVal colour As Color, ByVal y As Integer) As Integer
-        Dim graph = CType(form.pictureBox1.Image, Bitmap)
-        Return Enumerable.Range(0, graph.Width).Count(Function(x) graph.GetPixel(x, y).ToArgb() = colour.ToArgb())
-    End Function
 End Class
