@@ -17,4 +17,14 @@ Public Class StartTests
         Assert.Equal("5s", form.lblSec1.Text)
         Assert.Equal("50s", form.lblSec10.Text)
     End Sub
+
+    ' The browser stand-in on PATH records each address it opens in stubs/browser/history.
+    <Fact>
+    Public Sub LogoOpensTheMakersSite()
+        Dim history = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../stubs/browser/history")
+        IO.File.Delete(history)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form.picbox_logo, {EventArgs.Empty})
+        Assert.True(WaitFor(Function() IO.File.Exists(history) AndAlso IO.File.ReadAllLines(history).Contains("http://www.belnetor.com")))
+        Assert.True(form.Visible)
+    End Sub
 End Class
