@@ -33,6 +33,7 @@ Public Class ControlTests
     Public Sub PinDirectionTogglesAndAnalogSlotsTogglePlotting()
         Connect()
         For Each pin In {"A0", "C6"}
+            board.Forget() ' Connect already had the board print each pin's "input".
             Dim type As Button = form.gbPort.Controls("cmdType" & pin)
             Dim status As Button = form.gbPort.Controls("cmdStatus" & pin)
             type.PerformClick()
