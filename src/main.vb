@@ -243,7 +243,11 @@ Public Class main
                 Next
             End If
         Next
+        g.Dispose()
+        p.Dispose()
+        Dim shownbmp As Image = pictureBox1.Image
         pictureBox1.Image = tmpbmp
+        If shownbmp IsNot Nothing Then shownbmp.Dispose()
         tmpbmp = Nothing
         p = Nothing
     End Sub
