@@ -255,7 +255,8 @@ Public Class main
     Private Sub cmdPeriodSet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPeriodSet.Click
         On Error GoTo L0
         ' Text that is not a number makes the comparison throw, and On Error sends it to the
-        ' message at L0 without changing Timer1. Values below 5 are raised to 5 and values above
+        ' message at L0 without changing Timer1, whose period goes back into the box, as
+        ' cmdMode_Click reads it from there. Values below 5 are raised to 5 and values above
         ' 86400 are cut to 86400. The clamped value is written back to the box before use.
         If txtPeriod.Text = 0 Or txtPeriod.Text < 5 Then
             txtPeriod.Text = 5
@@ -311,6 +312,7 @@ Public Class main
         Exit Sub
 
 L0:     MsgBox("Invalid Value!", MsgBoxStyle.Critical, "Error Message:")
+        txtPeriod.Text = Timer1.Interval / 100
     End Sub
 
 

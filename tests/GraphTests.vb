@@ -60,5 +60,9 @@ Public Class GraphTests
         Assert.Equal({"Invalid Value!"}, messages)
         Assert.Equal(500, form.Timer1.Interval)
         Assert.Equal("50s", form.lblSec10.Text)
+        Assert.Equal("5", form.txtPeriod.Text)
+        form.cmdMode.PerformClick()
+        form.cmdMode.PerformClick()
+        Assert.Equal(500, form.Timer1.Interval)
     End Sub
 End Class
