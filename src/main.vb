@@ -109,8 +109,7 @@ Public Class main
             End If
         Catch ex As Exception
         End Try
-        Dim ID As Process = Process.GetCurrentProcess()
-        ID.Kill()
+        Process.GetCurrentProcess().Kill()
     End Sub
 
     Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
