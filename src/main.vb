@@ -14,7 +14,6 @@ Public Class main
     Dim sg4Buf(110) As Int16
     Dim sg5Buf(110) As Int16
     Dim sg6Buf(110) As Int16
-    Dim tmpBuf(110) As Int16
     ''' <summary>
     ''' The scratch block takes 2 bytes per element, the width of Int16. For 111 elements that is
     ''' 222 bytes. It is allocated once and reused by every channel shift.
@@ -26,14 +25,12 @@ Public Class main
     Dim cmdPinStatus(20) As Button
     Dim pinName(20) As String
     Dim pinStatus(20) As String
-    Dim txtBuf As String
     Dim tx_step As Int16
 
     Dim rxBuf(20) As Int16
     Dim buf_cnt As Int16
     Dim rx_set As Int16
     Dim c As Int16
-    Dim sgBuf(10, 110) As Int16
     Dim x1 As Int16
     Dim y1 As Int16
     Dim x1_tmp As Int16
