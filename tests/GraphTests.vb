@@ -3,11 +3,6 @@ Imports Xunit
 Public Class GraphTests
     Inherits FormTest
 
-    ' A0's trace, red, at 2.5 V.
-    Function RedPixelsAt2V5() As Integer
-        Return PixelsInRow(Color.Red, 150)
-    End Function
-
     <Fact>
     Public Sub StopHoldsTheRedrawAndClearEmptiesTheHistories()
         Connect("A0=512", "A1=100", "A2=200", "A3=300", "A5=400", "B2=700")

@@ -51,6 +51,11 @@ Public MustInherit Class FormTest
         Return Enumerable.Range(0, graph.Width).Count(Function(x) graph.GetPixel(x, y).ToArgb() = colour.ToArgb())
     End Function
 
+    ' How many pixels of A0's trace, red, lie at 2.5 V.
+    Protected Function RedPixelsAt2V5() As Integer
+        Return PixelsInRow(Color.Red, 150)
+    End Function
+
     ' Starts the board stand-in on Port and connects to it through the form's own buttons.
     Protected Sub Connect(ByVal ParamArray levels() As String)
         board = New Board(levels)

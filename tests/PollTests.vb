@@ -28,11 +28,10 @@ Public Class PollTests
         Assert.True(WaitFor(Function() form.cmdStatusA0.Text = "2.50V"))
         Assert.True(WaitFor(Function() form.cmdStatusA1.Text = "5.00V"))
 
-        ' A0's trace, red at 2.5 V, grows leftwards from the graph's right end, one step a round.
-        Dim traced = Function() PixelsInRow(Color.Red, 150)
-        Assert.True(WaitFor(Function() traced() > 0))
-        Dim first = traced()
-        Assert.True(WaitFor(Function() traced() > first + 10))
+        ' A0's trace grows leftwards from the graph's right end, one step a round.
+        Assert.True(WaitFor(Function() RedPixelsAt2V5() > 0))
+        Dim first = RedPixelsAt2V5()
+        Assert.True(WaitFor(Function() RedPixelsAt2V5() > first + 10))
         Assert.Equal(0, PixelsInRow(Color.Orange, 0))
     End Sub
 End Class
